@@ -91,12 +91,12 @@ Partial Friend Class frmMain
 	End Sub
 
 	Private Sub File1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles File1.SelectedIndexChanged
-		' A drive root such as "C:\" already ends in a backslash, so adding another would give
-		' "C:\\a.bmp".
-		If Microsoft.VisualBasic.Right(File1.Path, 1) = "\" Then
+		' A root such as "/" or "C:\" already ends in the path separator, so adding another would
+		' double it.
+		If Microsoft.VisualBasic.Right(File1.Path, 1) = System.IO.Path.DirectorySeparatorChar Then
 			Text1.Text = File1.Path & File1.FileName
 		Else
-			Text1.Text = File1.Path & "\" & File1.FileName
+			Text1.Text = File1.Path & System.IO.Path.DirectorySeparatorChar & File1.FileName
 		End If
         ' If loading fails, the title stays "Loading...".
         frmPict.DefInstance.Text = "Loading..."
@@ -104,9 +104,10 @@ Partial Friend Class frmMain
         frmPict.DefInstance.ImagePicture.Image = System.Drawing.Image.FromFile(Text1.Text)
         frmPict.DefInstance.Text = File1.FileName
         Exit Sub
-' Only error 481 shows a message; any other error ends the handler silently.
+' Only error 7 (OutOfMemoryException, what Image.FromFile raises for an empty or broken
+' picture) shows a message; any other error ends the handler silently.
 picterr:    Select Case Err.Number
-            Case 481
+            Case 7
                 MsgBox("このﾌｧｲﾙには何も記録されていないか、壊れているようです")
         End Select
         Exit Sub
