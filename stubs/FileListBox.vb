@@ -68,8 +68,9 @@ Public Class FileListBox
 		Dim names As New List(Of String)
 		For Each file As String In IO.Directory.GetFiles(m_Path)
 			Dim attributes As IO.FileAttributes = IO.File.GetAttributes(file)
-			If (m_Hidden OrElse (attributes And IO.FileAttributes.Hidden) = 0) AndAlso (m_System OrElse (attributes And IO.FileAttributes.System) = 0) AndAlso Matches(IO.Path.GetFileName(file)) Then
-				names.Add(IO.Path.GetFileName(file))
+			Dim name As String = IO.Path.GetFileName(file)
+			If (m_Hidden OrElse (attributes And IO.FileAttributes.Hidden) = 0) AndAlso (m_System OrElse (attributes And IO.FileAttributes.System) = 0) AndAlso Matches(name) Then
+				names.Add(name)
 			End If
 		Next
 		names.Sort(StringComparer.OrdinalIgnoreCase)
