@@ -74,7 +74,8 @@ Friend Class frmPict
     End Sub
     Private Sub ImagePicture_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImagePicture.Click
         ' From the last item this wraps to the first; with nothing selected (-1), the next index
-        ' is 0.
+        ' is 0. An empty list has no next item.
+        If frmMain.DefInstance.File1.Items.Count = 0 Then Exit Sub
         If frmMain.DefInstance.File1.SelectedIndex = (frmMain.DefInstance.File1.Items.Count - 1) Then
             frmMain.DefInstance.File1.SelectedIndex = 0
         Else

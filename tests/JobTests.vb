@@ -96,6 +96,9 @@ Public Class JobTests
 		Raise(Pict.ImagePicture, "OnClick", EventArgs.Empty)
 		Assert.Equal(0, Main.File1.SelectedIndex)
 		Assert.Equal("a.bmp", Pict.Text)
+		Main.Dir1.Path = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "empty")).FullName
+		Raise(Pict.ImagePicture, "OnClick", EventArgs.Empty)
+		Assert.Equal(-1, Main.File1.SelectedIndex)
 	End Sub
 
 	<Fact> Public Sub ResizingKeepsThePictureFillingTheWindow()
