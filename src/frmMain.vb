@@ -87,7 +87,12 @@ Partial Friend Class frmMain
 	End Sub
 
 	Private Sub Drive1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Drive1.SelectedIndexChanged
+		' A drive that cannot be read, such as an empty disc drive, gives a message and leaves the
+		' lists where they were.
+		On Error GoTo driveerr
 		Dir1.Path = Drive1.Drive
+		Exit Sub
+driveerr:	MsgBox(Err.Description)
 	End Sub
 
 	Private Sub File1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles File1.SelectedIndexChanged

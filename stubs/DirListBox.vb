@@ -8,7 +8,7 @@ Public Class DirListBox
 	Private ReadOnly m_Folders As New List(Of String)
 
 	Public Sub New()
-		ReadFolder()
+		ReadFolder(m_Path)
 	End Sub
 
 	Public Property Path() As String
@@ -16,23 +16,30 @@ Public Class DirListBox
 			Return m_Path
 		End Get
 		Set(ByVal Value As String)
-			m_Path = IO.Path.GetFullPath(Value)
-			ReadFolder()
+			ReadFolder(IO.Path.GetFullPath(Value))
 			RaiseEvent Change(Me, EventArgs.Empty)
 		End Set
 	End Property
 
 	Public Shadows Sub Refresh()
-		ReadFolder()
+		ReadFolder(m_Path)
 		MyBase.Refresh()
 	End Sub
 
+	' A folder that cannot be read gives a message, and the list stays where it was.
 	Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
-		If SelectedIndex >= 0 Then Path = m_Folders(SelectedIndex)
+		Try
+			If SelectedIndex >= 0 Then Path = m_Folders(SelectedIndex)
+		Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+			MessageBox.Show(ex.Message)
+		End Try
 		MyBase.OnDoubleClick(e)
 	End Sub
 
-	Private Sub ReadFolder()
+	' A folder that cannot be read throws before Path or the list changes.
+	Private Sub ReadFolder(ByVal fullPath As String)
+		Dim subfolders As String() = IO.Directory.GetDirectories(fullPath)
+		m_Path = fullPath
 		m_Folders.Clear()
 		Dim folder As New IO.DirectoryInfo(m_Path)
 		Do While folder IsNot Nothing
@@ -40,7 +47,6 @@ Public Class DirListBox
 			folder = folder.Parent
 		Loop
 		Dim depth As Integer = m_Folders.Count
-		Dim subfolders As String() = IO.Directory.GetDirectories(m_Path)
 		Array.Sort(subfolders, StringComparer.OrdinalIgnoreCase)
 		m_Folders.AddRange(subfolders)
 		Items.Clear()

@@ -37,6 +37,21 @@ Public Class JobTests
 		target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
 	End Sub
 
+	' Runs an action and closes the message box that it shows; tells whether one showed.
+	Private Shared Function ClosesAMessage(ByVal action As Action) As Boolean
+		Dim shown As Boolean = False
+		Using closer As New Timer With {.Interval = 100}
+			AddHandler closer.Tick, Sub()
+				For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+					If Not TypeOf box Is frmMain AndAlso Not TypeOf box Is frmPict Then shown = True : box.Close()
+				Next
+			End Sub
+			closer.Start()
+			action()
+		End Using
+		Return shown
+	End Function
+
 	' Gives the window manager half a second to carry out what the program asked of it.
 	Private Shared Sub Settle()
 		Dim until As Date = Now.AddSeconds(0.5)
@@ -68,6 +83,18 @@ Public Class JobTests
 		Raise(Main.Drive1, "OnSelectedIndexChanged", EventArgs.Empty)
 		Assert.Equal(Main.Drive1.Drive, Main.Dir1.Path)
 		Assert.Equal(Main.Drive1.Drive, Main.File1.Path)
+		Dim drive As Object = Main.Drive1.SelectedItem
+		Dim gone As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "gone")).FullName
+		Main.Dir1.Path = Folder
+		IO.Directory.Delete(gone)
+		Main.Dir1.SelectedIndex = Main.Dir1.Items.Count - 1
+		Assert.True(ClosesAMessage(Sub() Raise(Main.Dir1, "OnDoubleClick", EventArgs.Empty)))
+		Main.Drive1.Items.Add(IO.Path.Combine(Folder, "not ready") & IO.Path.DirectorySeparatorChar)
+		Assert.True(ClosesAMessage(Sub() Main.Drive1.SelectedIndex = Main.Drive1.Items.Count - 1))
+		Assert.Equal(Folder, Main.Dir1.Path)
+		Assert.Equal({"a.bmp", "b.jpg", "c.gif"}, FileNames())
+		Main.Drive1.SelectedItem = drive
+		Main.Drive1.Items.RemoveAt(Main.Drive1.Items.Count - 1)
 	End Sub
 
 	<Fact> Public Sub PickingOrTypingAPatternFiltersTheFiles()
