@@ -106,7 +106,9 @@ driveerr:	MsgBox(Err.Description)
         ' If loading fails, the title stays "Loading...".
         frmPict.DefInstance.Text = "Loading..."
         On Error GoTo picterr
+        Dim shown As System.Drawing.Image = frmPict.DefInstance.ImagePicture.Image
         frmPict.DefInstance.ImagePicture.Image = System.Drawing.Image.FromFile(Text1.Text)
+        If Not shown Is Nothing Then shown.Dispose()
         frmPict.DefInstance.Text = File1.FileName
         Exit Sub
 ' Only error 7 (OutOfMemoryException, what Image.FromFile raises for an empty or broken
