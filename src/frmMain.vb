@@ -183,7 +183,7 @@ picterr:    Select Case Err.Number
 
 
 	Private Sub Text1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Enter
-		Text1.BorderStyle = Text1.BorderStyle.FixedSingle
+		Text1.BorderStyle = BorderStyle.FixedSingle
 	End Sub
 
 	Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
@@ -196,11 +196,11 @@ picterr:    Select Case Err.Number
 	End Sub
 
 	Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Leave
-		Text1.BorderStyle = Text1.BorderStyle.None
+		Text1.BorderStyle = BorderStyle.None
 	End Sub
 
 	Private Sub TextXY_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextXY.Enter
-		TextXY.BorderStyle = TextXY.BorderStyle.FixedSingle
+		TextXY.BorderStyle = BorderStyle.FixedSingle
 	End Sub
 
 	Private Sub TextXY_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextXY.KeyPress
@@ -212,6 +212,6 @@ picterr:    Select Case Err.Number
 	End Sub
 
 	Private Sub TextXY_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextXY.Leave
-		TextXY.BorderStyle = TextXY.BorderStyle.None
+		TextXY.BorderStyle = BorderStyle.None
 	End Sub
 End Class
