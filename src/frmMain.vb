@@ -187,12 +187,8 @@ picterr:    Select Case Err.Number
 	End Sub
 
 	Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
-		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		' Every key is thrown away, so both boxes show text but never accept typing.
-		KeyAscii = 0
-		If KeyAscii = 0 Then
-			eventArgs.Handled = True
-		End If
+		eventArgs.Handled = True
 	End Sub
 
 	Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Leave
@@ -204,11 +200,7 @@ picterr:    Select Case Err.Number
 	End Sub
 
 	Private Sub TextXY_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextXY.KeyPress
-		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
-		KeyAscii = 0
-		If KeyAscii = 0 Then
-			eventArgs.Handled = True
-		End If
+		eventArgs.Handled = True
 	End Sub
 
 	Private Sub TextXY_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TextXY.Leave
