@@ -156,7 +156,7 @@ picterr:    Select Case Err.Number
 		mnuHelpShow_Click(eventSender, eventArgs)
 	End Sub
 	Sub mnuHelpShow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpShow.Click
-        MsgBox("Penguin Pictcenter のヘルプファイルは HTML 形式で保存されています。" & Chr(13) & "セットアップしたフォルダにある readme.htm をお読みください。", MsgBoxStyle.Information)
+        MsgBox("Penguin Pictcenter のヘルプファイルは HTML 形式で保存されています。" & vbCr & "セットアップしたフォルダにある readme.htm をお読みください。", MsgBoxStyle.Information)
 	End Sub
 
 	Sub mnuOption_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

@@ -15,7 +15,7 @@ Friend Class frmVer
 	End Property
 #End Region
 	Private Sub frmVer_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Label1.Text = My.Application.Info.Title & Chr(13) & Chr(10) & "バージョン " & My.Application.Info.Version.ToString()
+		Label1.Text = My.Application.Info.Title & vbCrLf & "バージョン " & My.Application.Info.Version.ToString()
 	End Sub
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 		Me.Close()
